@@ -51,7 +51,7 @@ Partial Public Class MasterControl
             Return _rect
         End Get
         Set(ByVal value As Rectangle)
-            _rect = value
+            RectInternalAccess = value
         End Set
     End Property
 
@@ -208,7 +208,7 @@ Partial Public Class MasterControl
     ''' <summary>
     ''' Value holds one column title per column, separated by CRLF. Changing the count trims or
     ''' extends that list so the table painter and the generator always find at least Cols titles.
-    ''' The clamp to 1..26 acts on the stored count before the comparison.
+    ''' The new count and the stored count are clamped to 1..26 before the comparison.
     ''' </summary>
     Public Property Cols() As Integer
         Get
@@ -216,6 +216,8 @@ Partial Public Class MasterControl
         End Get
         Set(ByVal value As Integer)
             Dim t() As String
+            If value < 1 Then value = 1
+            If value > 26 Then value = 26
             If _cols < 1 Then _cols = 1
             If _cols > 26 Then _cols = 26
             If value < _cols Then
@@ -967,8 +969,8 @@ Partial Public Class MasterControl
 
     ''' <summary>
     ''' Expects the GenerateSaveCode layout with at least 22 NUL-separated fields. Strings become
-    ''' numbers through implicit conversion, so a non-numeric field throws. Every field goes through
-    ''' its property setter, so the clamps on FontSize and Rows apply on load.
+    ''' numbers through implicit conversion, so a non-numeric field throws. Every field but Min, Max
+    ''' and Cols goes through its property setter, so the clamps on FontSize and Rows apply on load.
     ''' </summary>
     Public Sub LoadCode(ByVal code As String)
         Dim zeile() As String, teil() As String
@@ -988,12 +990,11 @@ Partial Public Class MasterControl
         PassChar = zeile(8)
 
         Checked = zeile(9)
-        ' Min, Max and Cols run after Value is assigned, and their setters can rewrite Value and
-        ' each other. Reordering these assignments changes what is loaded.
-        Min = zeile(10)
-        Max = zeile(11)
+        ' Min, Max and Cols are stored as saved: their setters would rewrite Value and each other.
+        _min = zeile(10)
+        _max = zeile(11)
         Rows = zeile(12)
-        Cols = zeile(13)
+        _cols = zeile(13)
         RadioGroup = zeile(14)
 
         ' Events

@@ -398,9 +398,11 @@ Public Class PropertyList
                 _mc.Name = Replace(.Value, " ", "")
             ' These captions must match those in loadProperties exactly, because the caption is
             ' the only link between a row and the element member it writes. "Beschriftung",
-            ' "Einträge" and "Wert" all write to Value.
-            ElseIf .Caption = "Beschriftung" Or .Caption = "Einträge" Then
+            ' "Einträge", "Inhalt" and "Wert" all write to Value.
+            ElseIf .Caption = "Beschriftung" Or .Caption = "Einträge" Or .Caption = "Inhalt" Then
                 _mc.Value = .Value
+            ElseIf .Caption = "Ersatzzeichen" Then
+                _mc.PassChar = .Value
             ElseIf .Caption = "Links" Then
                 _mc.Rect = New Rectangle(.Value, _mc.Rect.Y, _mc.Rect.Width, _mc.Rect.Height)
             ElseIf .Caption = "Oben" Then

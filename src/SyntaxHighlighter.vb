@@ -80,13 +80,13 @@ Public Class SyntaxHighlighter
 
         ' ** comments1
         start = _rtf_temp.Find("//")
-        If start <> -1 Then ende = _rtf_temp.Find(vbCr, start + 2, RichTextBoxFinds.None)
+        If start <> -1 Then ende = _rtf_temp.Find(vbLf, start + 2, RichTextBoxFinds.None)
         If ende = -1 Then ende = _rtf_temp.TextLength
         While start <> -1 And ende < _rtf_temp.TextLength
             _rtf_temp.Select(start, ende - start)
             _rtf_temp.SelectionColor = colComment
             start = _rtf_temp.Find("//", ende + 1, RichTextBoxFinds.None)
-            If start <> -1 Then ende = _rtf_temp.Find(vbCr, start + 1, RichTextBoxFinds.None)
+            If start <> -1 Then ende = _rtf_temp.Find(vbLf, start + 1, RichTextBoxFinds.None)
             If ende = -1 Then ende = _rtf_temp.TextLength
         End While
 

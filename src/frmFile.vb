@@ -54,6 +54,11 @@ Public Class frmFile
                 Catch ex As Exception
                     MsgBox("Die ausgewählte Bilddatei ist ungültig." & vbCrLf & "Unterstützte Formate: GIF, JPG, PNG", MsgBoxStyle.Exclamation, "Datei ungültig")
                 End Try
+            Else
+                ' Sounds and films are kept as chosen; Übernehmen writes txtFile to the value.
+                txtFile.Text = ofd.FileName
+                lblFile.Text = Mid(ofd.FileName, InStrRev(ofd.FileName, "\") + 1)
+                lblSize.Text = FormatFileSize(FileLen(ofd.FileName), "KB", 1)
             End If
         End If
     End Sub

@@ -63,6 +63,7 @@ Partial Class frmMain
         Me.mnuHelpHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelpSeperator = New System.Windows.Forms.ToolStripSeparator
         Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuHelpUpdate = New System.Windows.Forms.ToolStripMenuItem
         Me.stStatus = New System.Windows.Forms.StatusStrip
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
         Me.tsToolbar = New System.Windows.Forms.ToolStrip
@@ -352,6 +353,7 @@ Partial Class frmMain
         '
         'mnuViewGrid
         '
+        Me.mnuViewGrid.Checked = True
         Me.mnuViewGrid.Name = "mnuViewGrid"
         Me.mnuViewGrid.Size = New System.Drawing.Size(175, 22)
         Me.mnuViewGrid.Text = "Gitternetz anzeigen"
@@ -377,7 +379,7 @@ Partial Class frmMain
         '
         'mnuHelp
         '
-        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpHelp, Me.mnuHelpSeperator, Me.mnuHelpAbout})
+        Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelpHelp, Me.mnuHelpSeperator, Me.mnuHelpUpdate, Me.mnuHelpAbout})
         Me.mnuHelp.Name = "mnuHelp"
         Me.mnuHelp.Size = New System.Drawing.Size(24, 20)
         Me.mnuHelp.Text = "?"
@@ -400,6 +402,12 @@ Partial Class frmMain
         Me.mnuHelpAbout.ShortcutKeys = System.Windows.Forms.Keys.F2
         Me.mnuHelpAbout.Size = New System.Drawing.Size(152, 22)
         Me.mnuHelpAbout.Text = "Über RenriDex"
+        '
+        'mnuHelpUpdate
+        '
+        Me.mnuHelpUpdate.Name = "mnuHelpUpdate"
+        Me.mnuHelpUpdate.Size = New System.Drawing.Size(152, 22)
+        Me.mnuHelpUpdate.Text = "Nach Updates suchen"
         '
         'stStatus
         '
@@ -899,6 +907,7 @@ Partial Class frmMain
     Friend WithEvents mnuHelpHelp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelpSeperator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpUpdate As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewGrid As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuViewSwitchToolbar As System.Windows.Forms.ToolStripMenuItem

@@ -403,6 +403,12 @@ Public Class frmMain
 
     End Sub
 
+    Private Sub mnuHelpUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpUpdate.Click
+
+        frmUpdate.ShowDialog(Me)
+
+    End Sub
+
     Private Sub mnuFileSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSaveAs.Click
 
         Dim sf As New SaveFileDialog()

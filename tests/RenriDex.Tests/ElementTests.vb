@@ -1,0 +1,79 @@
+Public Class ElementTests
+
+    <Fact>
+    Sub SavedTableAndSliderLoadBackAsSaved()
+        Dim main As frmMain = MainWindow()
+        _currentTool = 12
+        Mouse(main.wbControls, "Down", 20, 20)
+        EditRow(main.proList, "Spalten", "4")
+        _currentTool = 10
+        Mouse(main.wbControls, "Down", 20, 250)
+        EditRow(main.proList, "Maximum", "200")
+        EditRow(main.proList, "Minimum", "150")
+        EditRow(main.proList, "Wert", "170")
+
+        Dim saved As String = main.GenerateSaveCode()
+        main.mnuFileNewStandard.PerformClick()
+        main.LoadCode(saved)
+
+        Dim table As MasterControl = main.wbControls.WorkBoardControls(1)
+        Dim slider As MasterControl = main.wbControls.WorkBoardControls(2)
+        Assert.Equal("A" & vbCrLf & "B" & vbCrLf & "C" & vbCrLf & "D", table.Value)
+        Assert.Equal({150, 200, 170}, {slider.Min, slider.Max, CInt(slider.Value)})
+        Assert.Equal(New Rectangle(20, 250, 149, 29), slider.RealRect)
+        Assert.Equal(saved, main.GenerateSaveCode())
+    End Sub
+
+    <Theory>
+    <InlineData(0, 1, "A")>
+    <InlineData(30, 26, "Z")>
+    <InlineData(2, 2, "B")>
+    Sub ColumnsKeepToOneToTwentySix(ByVal entered As Integer, ByVal cols As Integer, ByVal lastTitle As String)
+        Dim main As frmMain = MainWindow()
+        _currentTool = 12
+        Mouse(main.wbControls, "Down", 20, 20)
+        EditRow(main.proList, "Spalten", entered)
+
+        Dim table As MasterControl = main.wbControls.WorkBoardControls(1)
+        Dim titles() As String = Split(table.Value, vbCrLf)
+        Assert.Equal(cols, table.Cols)
+        Assert.Equal(cols, titles.Length)
+        Assert.Equal(lastTitle, titles(cols - 1))
+    End Sub
+
+    <Fact>
+    Sub ContentAndPasswordCharRowsReachElement()
+        Dim main As frmMain = MainWindow()
+        _currentTool = 5
+        Mouse(main.wbControls, "Down", 20, 20)
+        EditRow(main.proList, "Inhalt", "Hallo")
+        Assert.Equal("Hallo", main.wbControls.WorkBoardControls(1).Value)
+        Assert.Equal("Hallo", RowText(main.proList, "Inhalt"))
+
+        _currentTool = 6
+        Mouse(main.wbControls, "Down", 20, 200)
+        EditRow(main.proList, "Ersatzzeichen", "#")
+        Assert.Equal("#"c, main.wbControls.WorkBoardControls(2).PassChar)
+        main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
+        Assert.Contains("new Kennwortfeld(20, 200, 120, 22, '#');", main.cbCode.rtfCode.Text)
+    End Sub
+
+    <Fact>
+    Sub LineCommentIsColoured()
+        Dim main As frmMain = MainWindow()
+        _currentTool = 7
+        Mouse(main.wbControls, "Down", 20, 20)
+        EditRow(main.proList, "Aktiviert", "1")
+        main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
+        main.cbCode.Highlight()
+
+        Dim box As RichTextBoxEx = main.cbCode.rtfCode
+        Dim comment As Integer = box.Text.IndexOf("// Schalter aktivieren")
+        box.Select(comment + 5, 1)
+        Assert.Equal(Color.FromArgb(160, 160, 160).ToArgb(), box.SelectionColor.ToArgb())
+        ' The comment ends with its line.
+        box.Select(box.Text.IndexOf(vbLf, comment) + 1, 1)
+        Assert.NotEqual(Color.FromArgb(160, 160, 160).ToArgb(), box.SelectionColor.ToArgb())
+    End Sub
+
+End Class
