@@ -11,7 +11,12 @@ Public Module Program
         Console.WriteLine("Update server: " & args(0) & " on 127.0.0.1:" & args(1))
         Do
             Using client As TcpClient = listener.AcceptTcpClient()
-                Serve(client.GetStream(), args(0))
+                Try
+                    Serve(client.GetStream(), args(0))
+                Catch ex As IOException
+                    ' The client went away before the answer was sent; serve the next one.
+                    Console.WriteLine(ex.Message)
+                End Try
             End Using
         Loop
     End Sub

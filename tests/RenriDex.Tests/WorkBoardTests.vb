@@ -28,6 +28,25 @@ Public Class WorkBoardTests
     End Sub
 
     <Fact>
+    Sub ImageShowsItsPictureFile()
+        Dim main As frmMain = MainWindow()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "renridex-bild.png")
+        Using bmp As New Bitmap(80, 60), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.Orange)
+            bmp.Save(file, Imaging.ImageFormat.Png)
+        End Using
+        _currentTool = 13
+        Mouse(main.wbControls, "Down", 40, 40)
+        Dim image As MasterControl = main.wbControls.WorkBoardControls(1)
+        Assert.NotEqual(Color.Orange.ToArgb(), Painted(main.wbControls).GetPixel(45, 45).ToArgb())
+
+        image.Value = file
+        image.RectInternalAccess = New Rectangle(40, 40, 80, 60)
+        main.wbControls.SaveSnapshot()
+        Assert.Equal(Color.Orange.ToArgb(), Painted(main.wbControls).GetPixel(110, 95).ToArgb())
+    End Sub
+
+    <Fact>
     Sub MovedElementLandsOnGridAndUndoRedoMovesIt()
         Dim main As frmMain = MainWindow()
         Dim board As WorkBoard = main.wbControls
