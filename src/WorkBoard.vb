@@ -139,6 +139,7 @@ Public Class WorkBoard
             RaiseEvent PropertyChanged()
             hit = _newControl(_alignPoint(e.Location))
             _controls.Add(hit)
+            SaveSnapshot()
         End If
 
         For Each mc As MasterControl In _controls
@@ -149,7 +150,7 @@ Public Class WorkBoard
         _moved = False
         If Not hit Is Nothing Then _dragOffset = New Point(e.X - hit.Rect.X, e.Y - hit.Rect.Y)
 
-        SaveSnapshot()
+        ' The marks are drawn over the picture, so a new selection only needs a repaint.
         Invalidate()
         RaiseEvent ControlChanged(hit)
     End Sub
