@@ -316,7 +316,9 @@ Public Class PropertyList
     Private Sub txtMultiline_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMultiline.KeyUp
         If e.KeyCode = Keys.Enter Then
             If Not e.Control Then
-                curProperty.Value = sender.Text
+                ' The box's own line breaks differ by platform; Value keeps entries apart with
+                ' vbCrLf.
+                curProperty.Value = Join(txtMultiline.Lines, vbCrLf)
                 _updateCurrentProperty()
 
                 lstProperties.Focus()

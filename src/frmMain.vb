@@ -522,6 +522,13 @@ Public Class frmMain
 
     End Sub
 
+    Private Sub mnuFileExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileExit.Click
+
+        ' Das Hauptfenster schließen beendet das Programm
+        Me.Close()
+
+    End Sub
+
 #End Region
 
 #Region "Logikteil"

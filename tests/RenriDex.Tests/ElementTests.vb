@@ -24,6 +24,30 @@ Public Class ElementTests
         Assert.Equal(saved, main.GenerateSaveCode())
     End Sub
 
+    <Fact>
+    Sub EntriesTypedAsLinesStayEntries()
+        Dim main As frmMain = MainWindow()
+        Dim list As PropertyList = main.proList
+        _currentTool = 9
+        Mouse(main.wbControls, "Down", 20, 20)
+        ' Typed lines as Mono's box separates them.
+        OpenRow(list, "Einträge")
+        list.txtMultiline.Text = "Rot" & vbLf & "Gruen" & vbLf & "Blau"
+        Invoke(list, GetType(PropertyList), "txtMultiline_KeyUp", list.txtMultiline, New KeyEventArgs(Keys.Enter))
+        Assert.Equal("3 Einträge", RowText(list, "Einträge"))
+        main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
+        Assert.Contains("hatAuswahl1.haengeAn(""Rot"");" & vbLf & "        hatAuswahl1.haengeAn(""Gruen"");" & vbLf & "        hatAuswahl1.haengeAn(""Blau"");", main.cbCode.rtfCode.Text)
+
+        Dim saved As String = main.GenerateSaveCode()
+        main.mnuFileNewStandard.PerformClick()
+        main.LoadCode(saved)
+        Assert.Equal("Rot" & vbCrLf & "Gruen" & vbCrLf & "Blau", main.wbControls.WorkBoardControls(1).Value)
+        Mouse(main.wbControls, "Down", 25, 25)
+        list.txtMultiline.Text = ""
+        OpenRow(list, "Einträge")
+        Assert.Equal({"Rot", "Gruen", "Blau"}, list.txtMultiline.Lines)
+    End Sub
+
     <Theory>
     <InlineData(0, 1, "A")>
     <InlineData(30, 26, "Z")>

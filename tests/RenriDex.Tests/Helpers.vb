@@ -48,6 +48,15 @@ Module Helpers
     End Sub
 
     ''' <summary>
+    ''' Clicks the property list's row caption, which opens its editor.
+    ''' </summary>
+    Sub OpenRow(ByVal list As PropertyList, ByVal caption As String)
+        For Each item As ListViewItem In list.lstProperties.Items
+            If item.Text = caption Then Mouse(list.lstProperties, "Click", item.Bounds.X + 5, item.Bounds.Y + 5)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The text of the property list's row caption.
     ''' </summary>
     Function RowText(ByVal list As PropertyList, ByVal caption As String) As String
