@@ -72,7 +72,7 @@ Module General
         Dim objVersion As System.Version
         objVersion = My.Application.Info.Version
 
-        Return objVersion.Major & "." & objVersion.MajorRevision & "." & objVersion.Minor
+        Return objVersion.Major & "." & objVersion.Minor & "." & objVersion.Build
 
     End Function
 
@@ -95,7 +95,9 @@ Module General
     End Function
 
     Public Sub ResetProject()
-        ' alle Werte der Projekteigenschaften auf Initialwert zurücksetzen
+        ' alle Werte der Projekteigenschaften auf Initialwert zurücksetzen. A new project has no
+        ' file yet, so the next save asks for one instead of overwriting the previous project's.
+        _project_filename = ""
         _project_name = "Unbenanntes Projekt"
         _project_author = Environ("UserName")
         _project_version = "1.0"

@@ -447,8 +447,8 @@ Partial Public Class MasterControl
 
         g.DrawImage(My.Resources.progress_fill, _rect.X, _rect.Y, _rect.Width, _rect.Height)
         ' The fill width is proportional to Value / Max inside a 4 px margin on each side. With a
-        ' width of 108, Max 100 and Value 25, it is 100 / 100 * 25 = 25 px.
-        g.DrawImage(My.Resources.progress_value, _rect.X + 4, _rect.Y + 2, CInt((_rect.Width - 8) / Max * Value), Rect.Height - 4)
+        ' width of 108, Max 100 and Value 25, it is 100 / 100 * 25 = 25 px; Max 0 gives no fill.
+        g.DrawImage(My.Resources.progress_value, _rect.X + 4, _rect.Y + 2, If(Max = 0, 0, CInt((_rect.Width - 8) / Max * Value)), Rect.Height - 4)
 
         _unsetStretchMode(g)
 
@@ -489,8 +489,8 @@ Partial Public Class MasterControl
         g.DrawLine(seperatorColor, _rect.X, _rect.Y + CInt(_rect.Height / 2) - 1, _rect.X, _rect.Y + CInt(_rect.Height / 2) + 1)
 
         ' The thumb is 6 px wide, so its left edge ranges over Width - 6. With a width of 206,
-        ' _max 100 and _value 50, X is offset by 100.
-        g.DrawImage(My.Resources.slider_slider, _rect.X + CInt((_rect.Width - 6) / _max * _value), _rect.Y + CInt(_rect.Height / 2) - 10, 6, 19)
+        ' _max 100 and _value 50, X is offset by 100; with _max 0 the thumb stays at the left.
+        g.DrawImage(My.Resources.slider_slider, _rect.X + If(_max = 0, 0, CInt((_rect.Width - 6) / _max * _value)), _rect.Y + CInt(_rect.Height / 2) - 10, 6, 19)
     End Sub
 
     Private Sub _paintSound(ByVal g As Graphics)
@@ -629,7 +629,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Knopf " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Knopf(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Knopf(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             tmp += _generateWorkerString("Geklickt", Click)
             tmp += _generateWorkerString("FokusErhalten", FocusGet)
             tmp += _generateWorkerString("FokusVerloren", FocusLost)
@@ -648,7 +648,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Zeichenbereich " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Zeichenbereich(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Zeichenbereich(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             tmp += _generateFontString()
             tmp += _generateWorkerString("InhaltGeaendert", ContentChanged)
             tmp += _generateWorkerString("MarkierungGeaendert", SelectionChanged)
@@ -670,7 +670,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Schalter " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Schalter(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Schalter(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             If Checked = 1 Then tmp &= "        " & Name & ".schalteAn(); // Schalter aktivieren" & vbLf
             tmp += _generateWorkerString("Geklickt", Click)
             tmp += _generateWorkerString("FokusErhalten", FocusGet)
@@ -696,7 +696,7 @@ Partial Public Class MasterControl
             Dim splitted() As String = Split(Value, vbCrLf)
             If (Value <> "") Then
                 For i As Integer = 0 To splitted.Count - 1
-                    tmp &= "        " & Name & ".haengeAn(""" & splitted(i) & """);" & vbLf
+                    tmp &= "        " & Name & ".haengeAn(""" & _javaText(splitted(i)) & """);" & vbLf
                 Next
             End If
             tmp += _generateWorkerString("Geaendert", Changed)
@@ -721,7 +721,7 @@ Partial Public Class MasterControl
             If (Value <> "") Then
                 ' Backslashes are doubled so the Java string literal keeps the path. C:\a becomes
                 ' C:\\a.
-                tmp &= "        " & Name & ".ladeBild(""" & Replace(Value, "\", "\\") & """);" & vbLf
+                tmp &= "        " & Name & ".ladeBild(""" & _javaText(Value) & """);" & vbLf
             End If
         End If
 
@@ -734,7 +734,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Etikett " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Etikett(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Etikett(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             tmp += _generateAlignString()
         End If
 
@@ -749,7 +749,7 @@ Partial Public Class MasterControl
         ElseIf codeType = CodeType.Init Then
             tmp &= "        " & Name & " = new Film();" & vbLf
             If (Value <> "") Then
-                tmp &= "        " & Name & ".ladeFilm(""" & Replace(Value, "\", "\\") & """);" & vbLf
+                tmp &= "        " & Name & ".ladeFilm(""" & _javaText(Value) & """);" & vbLf
             End If
         End If
 
@@ -762,7 +762,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Kennwortfeld " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Kennwortfeld(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", '" & PassChar & "');" & vbLf
+            tmp &= "        " & Name & " = new Kennwortfeld(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", '" & _javaText(PassChar) & "');" & vbLf
             tmp += _generateAlignString()
             tmp += _generateFontString()
             tmp += _generateWorkerString("InhaltGeaendert", ContentChanged)
@@ -804,7 +804,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Radioknopf " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Radioknopf(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Radioknopf(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             If Checked = 1 Then
                 tmp &= "        " & Name & ".waehle();" & vbLf
             End If
@@ -826,7 +826,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Zeilenbereich " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Zeilenbereich(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Zeilenbereich(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             tmp += _generateFontString()
             tmp += _generateWorkerString("InhaltGeaendert", ContentChanged)
             tmp += _generateWorkerString("MarkierungGeaendert", SelectionChanged)
@@ -870,7 +870,7 @@ Partial Public Class MasterControl
         ElseIf codeType = CodeType.Init Then
             tmp &= "        " & Name & " = new Ton();" & vbLf
             If (Value <> "") Then
-                tmp &= "        " & Name & ".ladeTon(""" & Replace(Value, "\", "\\") & """);" & vbLf
+                tmp &= "        " & Name & ".ladeTon(""" & _javaText(Value) & """);" & vbLf
             End If
         End If
 
@@ -887,7 +887,7 @@ Partial Public Class MasterControl
             tmp &= "        " & Name & " = new Tabelle(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", " & Rows & ", " & Cols & ");" & vbLf
             For i = 1 To Cols
                 ' Column titles are numbered from 1 in the generated call.
-                tmp &= "        " & Name & ".setzeSpaltentitelAn(""" & ctext(i - 1) & """, " & i & ");" & vbLf
+                tmp &= "        " & Name & ".setzeSpaltentitelAn(""" & _javaText(ctext(i - 1)) & """, " & i & ");" & vbLf
             Next
             tmp += _generateWorkerString("InhaltGeaendert", ContentChanged)
             tmp += _generateWorkerString("MarkierungGeaendert", SelectionChanged)
@@ -909,7 +909,7 @@ Partial Public Class MasterControl
         If codeType = CodeType.Decleration Then
             tmp &= "    private Textfeld " & Name & ";" & vbLf
         ElseIf codeType = CodeType.Init Then
-            tmp &= "        " & Name & " = new Textfeld(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & Value & """);" & vbLf
+            tmp &= "        " & Name & " = new Textfeld(" & Rect.X & ", " & Rect.Y & ", " & Rect.Width & ", " & Rect.Height & ", """ & _javaText(Value) & """);" & vbLf
             tmp += _generateAlignString()
             tmp += _generateFontString()
             tmp += _generateWorkerString("InhaltGeaendert", ContentChanged)
@@ -946,7 +946,8 @@ Partial Public Class MasterControl
         tmp += _fontsize & vbNullChar
         tmp += _fontname & vbNullChar
         tmp += _fontmode & vbNullChar
-        tmp += _passchar & vbNullChar
+        ' A PassChar that is NUL, as an emptied row leaves it, is written as an empty field.
+        tmp += Replace(_passchar, vbNullChar, "") & vbNullChar
         tmp += _checked & vbNullChar
         tmp += _min & vbNullChar
         tmp += _max & vbNullChar
@@ -1073,6 +1074,16 @@ Partial Public Class MasterControl
     Private Function _generateWorkerString(ByVal _t As String, ByVal _v As Integer)
         If (_v = 1) Then Return "        " & Name & ".setzeBearbeiter" & _t & "(""" & Name & _t & """);" & vbLf
         Return ""
+    End Function
+
+    ''' <summary>
+    ''' Text as it stands inside a Java string or char literal: backslashes, quotes and apostrophes
+    ''' are escaped, each line break becomes \n and a NUL, as an emptied PassChar, \0. Sag "Hallo"
+    ''' becomes Sag \"Hallo\".
+    ''' </summary>
+    Private Function _javaText(ByVal text As String) As String
+        text = Replace(Replace(Replace(text, "\", "\\"), """", "\"""), "'", "\'")
+        Return Replace(Replace(Replace(Replace(text, vbCrLf, "\n"), vbCr, "\n"), vbLf, "\n"), vbNullChar, "\0")
     End Function
 
     ''' <summary>

@@ -224,6 +224,7 @@ Public Class PropertyList
             Dim frmF As Object = New frmFont
             frmF.SetMasterControl(_mc)
             frmF.ShowDialog(Me)
+            frmF.Dispose()
             loadProperties(_mc)
         ElseIf _mc.Type = MasterControl.ControlType.Image Or _
                _mc.Type = MasterControl.ControlType.Movie Or _
@@ -237,6 +238,7 @@ Public Class PropertyList
             Dim frmT As Object = New frmTable
             frmT.SetMasterControl(_mc)
             frmT.ShowDialog(Me)
+            frmT.Dispose()
             loadProperties(_mc)
         End If
 

@@ -39,26 +39,26 @@ Public Class SyntaxHighlighter
         ' perform highlighting
         ' ** words
         Dim word As String, pos As Integer
+        ' Only whole words in their own case count, so "int" in "print" or "Int" stays black.
+        Dim wordFind As RichTextBoxFinds = RichTextBoxFinds.WholeWord Or RichTextBoxFinds.MatchCase
         For Each word In keyWords
-            ' Find without options ignores case and also matches inside longer words, such as
-            ' "int" in "print".
-            pos = _rtf_temp.Find(word)
+            pos = _rtf_temp.Find(word, wordFind)
             Do While pos <> -1
                 _rtf_temp.Select(pos, Len(word))
                 _rtf_temp.SelectionColor = colWords
                 ' Find throws when the start lies past the text end; with length 10, "new" at 7
                 ' gives 11 and stops.
                 If pos + Len(word) + 1 > _rtf_temp.TextLength Then Exit Do
-                pos = _rtf_temp.Find(word, pos + Len(word) + 1, RichTextBoxFinds.NoHighlight)
+                pos = _rtf_temp.Find(word, pos + Len(word) + 1, RichTextBoxFinds.NoHighlight Or wordFind)
             Loop
         Next
         For Each word In keyTypes
-            pos = _rtf_temp.Find(word)
+            pos = _rtf_temp.Find(word, wordFind)
             Do While pos <> -1
                 _rtf_temp.Select(pos, Len(word))
                 _rtf_temp.SelectionColor = colTypes
                 If pos + Len(word) + 1 > _rtf_temp.TextLength Then Exit Do
-                pos = _rtf_temp.Find(word, pos + Len(word) + 1, RichTextBoxFinds.NoHighlight)
+                pos = _rtf_temp.Find(word, pos + Len(word) + 1, RichTextBoxFinds.NoHighlight Or wordFind)
             Loop
         Next
 
@@ -79,13 +79,14 @@ Public Class SyntaxHighlighter
         End While
 
         ' ** comments1
+        ' A comment on the last line ends with the text; it is coloured, and the search stops.
         start = _rtf_temp.Find("//")
         If start <> -1 Then ende = _rtf_temp.Find(vbLf, start + 2, RichTextBoxFinds.None)
         If ende = -1 Then ende = _rtf_temp.TextLength
-        While start <> -1 And ende < _rtf_temp.TextLength
+        While start <> -1
             _rtf_temp.Select(start, ende - start)
             _rtf_temp.SelectionColor = colComment
-            start = _rtf_temp.Find("//", ende + 1, RichTextBoxFinds.None)
+            start = If(ende < _rtf_temp.TextLength, _rtf_temp.Find("//", ende + 1, RichTextBoxFinds.None), -1)
             If start <> -1 Then ende = _rtf_temp.Find(vbLf, start + 1, RichTextBoxFinds.None)
             If ende = -1 Then ende = _rtf_temp.TextLength
         End While

@@ -46,6 +46,8 @@ Public Class frmFile
                     Dim bmp As Bitmap = Bitmap.FromFile(ofd.FileName)
                     ' change size of rect
                     _mc.RectInternalAccess = New Rectangle(_mc.Rect.X, _mc.Rect.Y, bmp.Width, bmp.Height)
+                    ' Only the size was needed; disposing releases the file.
+                    bmp.Dispose()
 
                     _mc.Value = ofd.FileName
                     txtFile.Text = ofd.FileName

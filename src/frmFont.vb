@@ -2,9 +2,10 @@ Public Class frmFont
     Private _mc As MasterControl
 
     Private Sub cmdAccept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
-        ' Both lists need a selection here, since a SelectedIndex of -1 makes Items.Item throw.
-        _mc.FontName = lstFont.Items.Item(lstFont.SelectedIndex)
-        _mc.FontSize = lstFontSize.Items.Item(lstFontSize.SelectedIndex)
+        ' A list without a selection, as for a stored font that it does not hold, keeps the
+        ' element's value; Items.Item would throw for a SelectedIndex of -1.
+        If lstFont.SelectedIndex <> -1 Then _mc.FontName = lstFont.Items.Item(lstFont.SelectedIndex)
+        If lstFontSize.SelectedIndex <> -1 Then _mc.FontSize = lstFontSize.Items.Item(lstFontSize.SelectedIndex)
         ' FontMode adds bold as 1 and italic as 2, so both gives 3.
         _mc.FontMode = IIf(chkBold.Checked, 1, 0)
         _mc.FontMode += IIf(chkItalic.Checked, 2, 0)

@@ -374,18 +374,20 @@ Public Class frmMain
 
         If [of].ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 
-            ' Dateiname speichern
-            _project_filename = [of].FileName
-
             ' Datei einlesen und in String laden
             Dim sr As New IO.StreamReader([of].FileName)
 
-            ' Undo / Redo löschen
-            _controlredo.Clear()
-            _controlundo.Clear()
+            ' Code laden. Only a verified file becomes the project file and ends the undo history.
+            If LoadCode(sr.ReadToEnd()) Then
 
-            ' Code laden
-            LoadCode(sr.ReadToEnd())
+                ' Dateiname speichern
+                _project_filename = [of].FileName
+
+                ' Undo / Redo löschen
+                _controlredo.Clear()
+                _controlundo.Clear()
+
+            End If
 
             ' Direkt zum Designer weiterleiten
             tabProjects.SelectTab(1)
@@ -558,7 +560,11 @@ Public Class frmMain
 
     End Function
 
-    Public Sub LoadCode(ByVal code As String)
+    ''' <summary>
+    ''' Loads a project from the text of a .bgc file. Returns False, with a message, when the file
+    ''' fails its checksum; the project in use is then left as it was.
+    ''' </summary>
+    Public Function LoadCode(ByVal code As String) As Boolean
 
         ' Datei prüfen
         Dim p1 As String = Mid(code, 1, 32)
@@ -588,6 +594,7 @@ Public Class frmMain
 
             ' Code zum Steuerelement weitergeben
             wbControls.LoadCode(code)
+            Return True
 
         Else
 
@@ -602,9 +609,10 @@ Public Class frmMain
                    MsgBoxStyle.Critical,
                    "Fehler"
                    )
+            Return False
         End If
 
-    End Sub
+    End Function
 
 
     Public Sub _refreshTabNames()

@@ -45,7 +45,11 @@ Public Class frmUpdate
     End Sub
 
     Private Sub cmdStartUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStartUpdate.Click
+        ' The download lets clicks through, so the button is off until it ends; another would start
+        ' a second download of the same file.
+        cmdStartUpdate.Enabled = False
         Call DownloadItem("http://updates.vendor.example/test.msi", "C:\test.msi")
+        cmdStartUpdate.Enabled = True
         Me.Close()
     End Sub
 
@@ -55,28 +59,40 @@ Public Class frmUpdate
 
     End Sub
 
+    ''' <summary>
+    ''' Shows this version and the newest one with its size. When the version server can't be
+    ''' asked, the error is shown and the form closes, as after a failed download.
+    ''' </summary>
     Private Sub _getVersion()
         Dim encoding As New ASCIIEncoding()
         Dim strVersion As String = ""
         Dim arrParts() As String
 
         Dim bytReceiveBuffer(1024) As Byte
-        Dim request As HttpWebRequest = DirectCast( _
-            System.Net.WebRequest.Create("http://www.vendor.example/currentversion.php"), _
-            HttpWebRequest)
-        Dim response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
-        Dim readStream As BinaryReader = New BinaryReader(response.GetResponseStream())
+        Dim response As HttpWebResponse = Nothing
+        Try
+            Dim request As HttpWebRequest = DirectCast( _
+                System.Net.WebRequest.Create("http://www.vendor.example/currentversion.php"), _
+                HttpWebRequest)
+            response = DirectCast(request.GetResponse(), HttpWebResponse)
+            Dim readStream As BinaryReader = New BinaryReader(response.GetResponseStream())
 
-        Dim nReadByteCount As Integer
-        Do
-            nReadByteCount = readStream.Read(bytReceiveBuffer, 0, 1024)
-            strVersion &= encoding.GetString(bytReceiveBuffer, 0, nReadByteCount)
-        Loop While nReadByteCount <> 0
-        readStream.Close()
+            Dim nReadByteCount As Integer
+            Do
+                nReadByteCount = readStream.Read(bytReceiveBuffer, 0, 1024)
+                strVersion &= encoding.GetString(bytReceiveBuffer, 0, nReadByteCount)
+            Loop While nReadByteCount <> 0
+            readStream.Close()
 
-        arrParts = Split(strVersion, vbLf)
-        lblCurrentVersion.Text = arrParts(0)
-        lblUpdateSize.Text = arrParts(1)
+            arrParts = Split(strVersion, vbLf)
+            lblCurrentVersion.Text = arrParts(0)
+            lblUpdateSize.Text = arrParts(1)
+        Catch SBEx As Exception
+            MessageBox.Show("Fehler: " & ControlChars.NewLine & SBEx.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            Me.Close()
+        Finally
+            If Not response Is Nothing Then response.Close()
+        End Try
 
         lblThisVersion.Text = Application.ProductVersion.ToString()
 

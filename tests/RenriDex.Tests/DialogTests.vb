@@ -57,6 +57,46 @@ Public Class DialogTests
         Assert.Contains("hatTabelle1.setzeSpaltentitelAn(""Ort"", 3);", main.cbCode.rtfCode.Text)
     End Sub
 
+    <Fact>
+    Sub FontDialogSetsChosenFontAndKeepsOneItDoesNotList()
+        Dim main As frmMain = MainWindow()
+        _currentTool = 3
+        Mouse(main.wbControls, "Down", 20, 20)
+        ' A font that an older file brings, which neither list holds.
+        Dim field As MasterControl = main.wbControls.WorkBoardControls(1)
+        field.FontName = "Courier"
+        field.FontSize = 13
+        WhenShown(Of frmFont)(Sub(f) f.cmdAccept.PerformClick())
+        Invoke(main.proList, GetType(PropertyList), "cmdBrowse_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("13pt, Courier", RowText(main.proList, "Schriftart"))
+
+        WhenShown(Of frmFont)(Sub(f)
+                                  f.lstFont.SelectedItem = "Arial"
+                                  f.lstFontSize.SelectedItem = "16"
+                                  f.chkBold.Checked = True
+                                  f.cmdAccept.PerformClick()
+                              End Sub)
+        Invoke(main.proList, GetType(PropertyList), "cmdBrowse_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("16pt, Arial", RowText(main.proList, "Schriftart"))
+        Assert.Equal(1, field.FontMode)
+    End Sub
+
+    <Fact>
+    Sub SoundFileChosenInDialogIsKept()
+        Dim main As frmMain = MainWindow()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "renridex-ton.wav")
+        IO.File.WriteAllBytes(file, New Byte(2047) {})
+        _currentTool = 14
+        Mouse(main.wbControls, "Down", 20, 20)
+        WhenShown(Of frmFile)(Sub(f)
+                                  WhenFileDialogShown(file)
+                                  f.cmdBrowse.PerformClick()
+                                  f.cmdAccept.PerformClick()
+                              End Sub)
+        Invoke(main.proList, GetType(PropertyList), "cmdBrowse_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(file, main.wbControls.WorkBoardControls(1).Value)
+    End Sub
+
     <Theory>
     <InlineData("Name|Alter|Ort|Extra", "Name|Alter|Ort")>
     <InlineData("Name", "Name|B|C")>

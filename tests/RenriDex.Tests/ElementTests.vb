@@ -80,6 +80,43 @@ Public Class ElementTests
         Assert.Equal("#"c, main.wbControls.WorkBoardControls(2).PassChar)
         main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
         Assert.Contains("new Kennwortfeld(20, 200, 120, 22, '#');", main.cbCode.rtfCode.Text)
+
+        ' An emptied row leaves no character: the code carries it as an escape and goes on, and the
+        ' saved project still loads field by field.
+        EditRow(main.proList, "Ersatzzeichen", "")
+        main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
+        Assert.Contains("new Kennwortfeld(20, 200, 120, 22, '\0');", main.cbCode.rtfCode.Text)
+        Assert.EndsWith("}", main.cbCode.rtfCode.Text)
+        main.LoadCode(main.GenerateSaveCode())
+        Dim loaded As MasterControl = main.wbControls.WorkBoardControls(2)
+        Assert.Equal(vbNullChar, loaded.PassChar.ToString())
+        Assert.Equal({100, 5}, {loaded.Max, loaded.Rows})
+    End Sub
+
+    <Fact>
+    Sub QuotesBackslashesAndLinesStayInsideJavaStrings()
+        Dim main As frmMain = MainWindow()
+        _currentTool = 1
+        Mouse(main.wbControls, "Down", 20, 20)
+        EditRow(main.proList, "Beschriftung", "Sag ""Hallo"" C:\Daten")
+        _currentTool = 4
+        Mouse(main.wbControls, "Down", 20, 100)
+        EditRow(main.proList, "Inhalt", "Zeile eins" & vbCrLf & "Zeile zwei")
+        main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
+        Assert.Contains("new Etikett(20, 20, 100, 20, ""Sag \""Hallo\"" C:\\Daten"");", main.cbCode.rtfCode.Text)
+        Assert.Contains("new Zeichenbereich(20, 100, 150, 80, ""Zeile eins\nZeile zwei"");", main.cbCode.rtfCode.Text)
+    End Sub
+
+    <Fact>
+    Sub SliderAndProgressWithMaximumZeroStillDraw()
+        Dim main As frmMain = MainWindow()
+        For Each tool As Integer In {10, 11}
+            _currentTool = tool
+            Mouse(main.wbControls, "Down", 20 + (tool - 10) * 200, 20)
+            EditRow(main.proList, "Wert", "50")
+            EditRow(main.proList, "Maximum", "0")
+            Assert.Equal({"0", "50"}, {RowText(main.proList, "Maximum"), RowText(main.proList, "Wert")})
+        Next
     End Sub
 
     <Fact>

@@ -70,17 +70,47 @@ Module Helpers
     ''' Runs answer on the first form of type T once it is shown; call it before what shows it.
     ''' </summary>
     Sub WhenShown(Of T As Form)(ByVal answer As Action(Of T))
+        WhenShown(Function(f) TypeOf f Is T, Sub(f) answer(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>
+    ''' Runs answer on the first shown form that fits; call it before what shows it.
+    ''' </summary>
+    Sub WhenShown(ByVal fits As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
+                                       If fits(f) AndAlso f.Visible Then
                                            timer.Stop()
-                                           answer(DirectCast(f, T))
+                                           answer(f)
                                            Return
                                        End If
                                    Next
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog, a form of its own under Mono, with path, as typing it as the
+    ''' file name and pressing Open or Save does.
+    ''' </summary>
+    Sub WhenFileDialogShown(ByVal path As String)
+        WhenShown(Function(f) f.GetType().Name = "DialogForm",
+                  Sub(f)
+                      f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                      f.AcceptButton.PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Hands the title of the next message box to answer and closes the box with its button.
+    ''' </summary>
+    Sub WhenMessageShown(ByVal answer As Action(Of String))
+        WhenShown(Function(f) f.GetType().Name = "MessageBoxForm",
+                  Sub(f)
+                      answer(f.Text)
+                      f.Controls.OfType(Of Button)().First().PerformClick()
+                  End Sub)
     End Sub
 
     Function Invoke(ByVal target As Object, ByVal type As Type, ByVal name As String, ParamArray args() As Object) As Object

@@ -25,6 +25,43 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Sub RejectedFileAndNewProjectLeaveSavedProjectFileAlone()
+        Dim main As frmMain = MainWindow()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "renridex-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim saved As String = IO.Path.Combine(folder, "Etikett.bgc"), notes As String = IO.Path.Combine(folder, "Notizen.bgc")
+        IO.File.WriteAllText(notes, "Notizen, keine Projektdatei")
+        _currentTool = 1
+        Mouse(main.wbControls, "Down", 40, 40)
+        WhenFileDialogShown(saved)
+        main.mnuFileSaveAs.PerformClick()
+        Dim project As String = IO.File.ReadAllText(saved)
+
+        ' A file that fails its check is refused and does not become the project's file.
+        Dim message As String = Nothing
+        WhenFileDialogShown(notes)
+        WhenMessageShown(Sub(title) message = title)
+        main.mnuFileLoad.PerformClick()
+        Assert.Equal("Fehler", message)
+        main.mnuFileSave.PerformClick()
+        Assert.Equal("Notizen, keine Projektdatei", IO.File.ReadAllText(notes))
+        Assert.Equal(project, IO.File.ReadAllText(saved))
+
+        ' A new project has no file yet, so saving it asks for one.
+        main.mnuFileNewStandard.PerformClick()
+        _currentTool = 2
+        Mouse(main.wbControls, "Down", 40, 100)
+        Dim asked As Boolean = False
+        WhenShown(Function(f) f.GetType().Name = "DialogForm", Sub(f)
+                                                                 asked = True
+                                                                 f.CancelButton.PerformClick()
+                                                             End Sub)
+        main.mnuFileSave.PerformClick()
+        Assert.True(asked)
+        Assert.Equal(project, IO.File.ReadAllText(saved))
+    End Sub
+
+    <Fact>
     Sub ExitItemClosesMainWindow()
         Dim main As frmMain = MainWindow()
         main.mnuFileExit.PerformClick()

@@ -21,7 +21,12 @@ Public Class UpdateTests
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & port)
 
         Dim main As frmMain = MainWindow()
+        Dim update As frmUpdate = RenriDex.My.MyProject.Forms.frmUpdate
         Dim shown() As String = Nothing
+        ' Whether the start button can be clicked while the download runs.
+        Dim startable As New List(Of Boolean)
+        Dim watch As EventHandler = Sub() startable.Add(update.cmdStartUpdate.Enabled)
+        AddHandler update.lblStatus.TextChanged, watch
         Dim startFolder As String = Directory.GetCurrentDirectory()
         Directory.SetCurrentDirectory(folder)
         Try
@@ -32,15 +37,34 @@ Public Class UpdateTests
             main.mnuHelpUpdate.PerformClick()
         Finally
             Directory.SetCurrentDirectory(startFolder)
+            RemoveHandler update.lblStatus.TextChanged, watch
         End Try
 
         Assert.Equal({"2.0.0", "2.1.0", "4 MB"}, shown)
-        Dim update As frmUpdate = RenriDex.My.MyProject.Forms.frmUpdate
+        Assert.NotEmpty(startable)
+        Assert.DoesNotContain(True, startable)
+        Assert.True(update.cmdStartUpdate.Enabled)
         Assert.False(update.Visible)
         Assert.Equal(package.Length, update.pgStatus.Value)
         Assert.Equal(package.Length, update.pgStatus.Maximum)
         ' Under Mono "C:\test.msi" is one file name in the working folder.
         Assert.Equal(package, File.ReadAllBytes(Path.Combine(folder, "C:\test.msi")))
+    End Sub
+
+    <Fact>
+    Sub UnreachableVersionServerIsReportedAndFormCloses()
+        ' A port that nothing listens on.
+        Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        free.Start()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(free.LocalEndpoint, IPEndPoint).Port)
+        free.Stop()
+
+        Dim main As frmMain = MainWindow()
+        Dim message As String = Nothing
+        WhenMessageShown(Sub(title) message = title)
+        main.mnuHelpUpdate.PerformClick()
+        Assert.Equal("Fehler", message)
+        Assert.False(RenriDex.My.MyProject.Forms.frmUpdate.Visible)
     End Sub
 
 End Class
