@@ -21,8 +21,6 @@ Public Class CodeBoard
 
     Public Sub GenerateCode(ByVal controls As Collection)
         Dim code As String
-        Dim aRadioCount() As Integer = {0, 0, 0, 0, 0, 0, 0, 0, 0}
-        Dim nRadioGroupCount As Integer = 0
 
         ' Kopfdaten erstellen!
         code = "/*" & vbLf & _
@@ -103,8 +101,6 @@ Public Class CodeBoard
     End Sub
 
     Public Sub Print()
-        Dim e As Exception
-
         Highlight()
         If pdPrint.ShowDialog = Windows.Forms.DialogResult.OK Then
             pdDocument.PrinterSettings = pdPrint.PrinterSettings
@@ -112,7 +108,7 @@ Public Class CodeBoard
             ' Any printing error ends in the message box and is not passed on.
             Try
                 pdDocument.Print()
-            Catch e
+            Catch ex As Exception
                 MsgBox("Die Codeansicht konnte nicht gedruckt werden." & vbNewLine & vbNewLine & _
                        "Dies kann folgende Gründe haben:" & vbNewLine & _
                        " - Es besteht keine Verbindung zum gewählten Drucker" & vbNewLine & _

@@ -83,12 +83,10 @@ Module General
     ''' <returns>Neue Collection</returns>
     Public Function CopyCollection(ByVal col As Collection) As Collection
         Dim c As New Collection
-        Dim o As Object
         Dim objItem As Object
 
         For Each objItem In col
-            o = objItem.Clone()
-            c.Add(o)
+            c.Add(objItem.Clone())
         Next
 
         Return c

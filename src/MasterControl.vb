@@ -382,7 +382,7 @@ Partial Public Class MasterControl
 
         g.FillRectangle(New SolidBrush(Color.White), _realrect)
 
-        If (Checked = "1") Then
+        If (Checked = 1) Then
             ' Centres the 13 px box vertically. A height of 23 gives an offset of 5.
             g.DrawImage(My.Resources.check_checked, _rect.X + 2, _rect.Y + CInt((_rect.Height - 13) / 2))
         Else
@@ -1071,8 +1071,8 @@ Partial Public Class MasterControl
     ''' suffix, for example setzeBearbeiterGeklickt("knopf1Geklickt"). It must match the method name
     ''' produced by _generateMethodString.
     ''' </summary>
-    Private Function _generateWorkerString(ByVal _t As String, ByVal _v As Integer)
-        If (_v = 1) Then Return "        " & Name & ".setzeBearbeiter" & _t & "(""" & Name & _t & """);" & vbLf
+    Private Function _generateWorkerString(ByVal eventName As String, ByVal enabled As Integer)
+        If (enabled = 1) Then Return "        " & Name & ".setzeBearbeiter" & eventName & "(""" & Name & eventName & """);" & vbLf
         Return ""
     End Function
 
@@ -1088,10 +1088,10 @@ Partial Public Class MasterControl
 
     ''' <summary>
     ''' Produces the empty Java method whose name _generateWorkerString registers. Both use Name
-    ''' &amp; _t, so the two must stay in step.
+    ''' &amp; eventName, so the two must stay in step.
     ''' </summary>
-    Private Function _generateMethodString(ByVal _t As String, ByVal _h As String, ByVal _v As Integer)
-        If (_v = 1) Then Return "    public void " & Name & _t & "() {" & vbLf & "        // Methodeninhalt für das Ereignis """ & _h & """" _
+    Private Function _generateMethodString(ByVal eventName As String, ByVal description As String, ByVal enabled As Integer)
+        If (enabled = 1) Then Return "    public void " & Name & eventName & "() {" & vbLf & "        // Methodeninhalt für das Ereignis """ & description & """" _
                 & vbLf & "    }" & vbLf & vbLf
         Return ""
     End Function
@@ -1111,11 +1111,11 @@ Partial Public Class MasterControl
     ''' KURSIVFETT.
     ''' </summary>
     Private Function _generateFontString()
-        Dim tmp1 As String = "", tmp2 As String = ""
-        If (FontName <> "Helvetica") Then tmp2 = "        " & Name & ".setzeSchriftart(Schrift." & IIf(FontName = "Arial", "ARIAL", "TIMESROMAN") & "); // Schriftart: " & IIf(FontName = "Arial", "Arial", "Times New Roman") & vbLf
-        If (FontSize <> 12) Then tmp2 &= "        " & Name & ".setzeSchriftgroesse(" & FontSize & "); // Schriftgröße " & FontSize & " setzen" & vbLf
-        If (FontMode <> 0) Then tmp2 += "        " & Name & ".setzeSchriftstil(Schrift." & IIf(FontMode = 1, "FETT", IIf(FontMode = 2, "KURSIV", "KURSIVFETT")) & "); // Schriftstil festlegen" & vbLf
-        Return tmp2
+        Dim tmp As String = ""
+        If (FontName <> "Helvetica") Then tmp = "        " & Name & ".setzeSchriftart(Schrift." & IIf(FontName = "Arial", "ARIAL", "TIMESROMAN") & "); // Schriftart: " & IIf(FontName = "Arial", "Arial", "Times New Roman") & vbLf
+        If (FontSize <> 12) Then tmp &= "        " & Name & ".setzeSchriftgroesse(" & FontSize & "); // Schriftgröße " & FontSize & " setzen" & vbLf
+        If (FontMode <> 0) Then tmp += "        " & Name & ".setzeSchriftstil(Schrift." & IIf(FontMode = 1, "FETT", IIf(FontMode = 2, "KURSIV", "KURSIVFETT")) & "); // Schriftstil festlegen" & vbLf
+        Return tmp
     End Function
 #End Region
 
