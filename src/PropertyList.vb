@@ -142,12 +142,12 @@ Public Class PropertyList
                     ' 98 is the width of the caption column, so the editor covers the value cell
                     ' of the clicked row.
                     txtText.Left = 98 : txtText.Top = mitem.Position.Y + 1
-                    txtText.Text = _findProperty(mitem.Text).Value
+                    txtText.Text = cprop.Value
                     txtText.Visible = True
                     txtText.Focus()
                 Case PropertyType.StringArray
                     txtMultiline.Left = 98 : txtMultiline.Top = mitem.Position.Y + 1
-                    txtMultiline.Text = _findProperty(mitem.Text).Value
+                    txtMultiline.Text = cprop.Value
                     txtMultiline.SelectionStart = Len(txtMultiline.Text)
                     txtMultiline.Visible = True
                     txtMultiline.Focus()
@@ -194,7 +194,7 @@ Public Class PropertyList
     Private Sub cmbCombo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbCombo.KeyPress
         ' Typed characters are discarded, so typing cannot jump to an entry. Choices are made by
         ' mouse or arrow keys.
-        e.KeyChar = ChrW(0)
+        e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub cmbCombo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCombo.LostFocus
@@ -220,8 +220,7 @@ Public Class PropertyList
            _mc.Type = MasterControl.ControlType.CharArea Or _
            _mc.Type = MasterControl.ControlType.RowArea Then
 
-            ' The dialog is held as Object, so SetMasterControl is bound at run time.
-            Dim frmF As Object = New frmFont
+            Dim frmF As New frmFont
             frmF.SetMasterControl(_mc)
             frmF.ShowDialog(Me)
             frmF.Dispose()
@@ -235,7 +234,7 @@ Public Class PropertyList
             loadProperties(_mc)
         ElseIf _mc.Type = MasterControl.ControlType.Table Then
 
-            Dim frmT As Object = New frmTable
+            Dim frmT As New frmTable
             frmT.SetMasterControl(_mc)
             frmT.ShowDialog(Me)
             frmT.Dispose()
@@ -255,7 +254,7 @@ Public Class PropertyList
 
         ' Enter commits only if _checkInput accepts the text. Either way, focus moves back to the
         ' list, and its LostFocus hides the box, discarding rejected input.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             If _checkInput(sender.Text) = True Then
                 curProperty.Value = sender.Text
                 _updateCurrentProperty()
@@ -264,17 +263,17 @@ Public Class PropertyList
             lstProperties.Focus()
         Else
             ' Backspace is always allowed, so the type filters below never block deleting.
-            If e.KeyChar = Chr(8) Then Exit Sub
+            If e.KeyChar = ControlChars.Back Then Exit Sub
 
             Select Case curProperty.Type
                 Case PropertyType.Integer
                     ' Only digits get through, so a minus sign cannot be typed into Integer rows.
-                    If InStr("0123456789" + Chr(8), e.KeyChar) = 0 Then
-                        e.KeyChar = Chr(0)
+                    If InStr("0123456789" + ControlChars.Back, e.KeyChar) = 0 Then
+                        e.KeyChar = ControlChars.NullChar
                     End If
                 Case PropertyType.Double
-                    If InStr("0123456789.," + Chr(8), e.KeyChar) = 0 Then
-                        e.KeyChar = Chr(0)
+                    If InStr("0123456789.," + ControlChars.Back, e.KeyChar) = 0 Then
+                        e.KeyChar = ControlChars.NullChar
                     End If
 
                     ' A typed comma becomes a point, so the text always uses "." as separator. The
@@ -284,17 +283,17 @@ Public Class PropertyList
                     End If
 
                     If e.KeyChar = "." And InStr(txtText.Text, ".") <> 0 Then
-                        e.KeyChar = Chr(0)
+                        e.KeyChar = ControlChars.NullChar
                     End If
                 Case PropertyType.Char
                     ' A Char row takes a single character. To change it, the old one must be
                     ' deleted first.
                     If Len(txtText.Text) > 0 Then
-                        e.KeyChar = Chr(0)
+                        e.KeyChar = ControlChars.NullChar
                     End If
                 Case PropertyType.String
                     ' Names may not contain spaces.
-                    If curProperty.Caption = "Name" And e.KeyChar = " " Then e.KeyChar = Chr(0)
+                    If curProperty.Caption = "Name" And e.KeyChar = " " Then e.KeyChar = ControlChars.NullChar
             End Select
         End If
     End Sub
@@ -394,8 +393,6 @@ Public Class PropertyList
         RaiseEvent PropertyChangedBefore()
 
         With curProperty
-            .Value = curProperty.Value
-
             If .Caption = "Name" Then
                 ' Spaces are removed here as well, since keystroke filtering in the text box does
                 ' not cover every way text can get into it.
