@@ -22,8 +22,8 @@ Public Class frmMain
 
         ' Toolauswahl zurücksetzen
         tsbToolbarLabel.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        ' Tool 1 is the label tool, matching the button highlighted above.
-        _currentTool = 1
+        ' The label tool, matching the button highlighted above.
+        _currentTool = MasterControl.ControlType.Label
 
     End Sub
 
@@ -96,7 +96,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
 
     End Sub
 
@@ -104,7 +104,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 2
+        _currentTool = MasterControl.ControlType.Button
 
 
     End Sub
@@ -113,7 +113,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 3
+        _currentTool = MasterControl.ControlType.Text
 
 
     End Sub
@@ -122,7 +122,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 4
+        _currentTool = MasterControl.ControlType.CharArea
 
 
     End Sub
@@ -131,7 +131,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 5
+        _currentTool = MasterControl.ControlType.RowArea
 
 
     End Sub
@@ -140,7 +140,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 6
+        _currentTool = MasterControl.ControlType.Password
 
 
     End Sub
@@ -149,7 +149,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 7
+        _currentTool = MasterControl.ControlType.Checkbox
 
 
     End Sub
@@ -158,7 +158,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 8
+        _currentTool = MasterControl.ControlType.Radio
 
 
     End Sub
@@ -167,7 +167,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 9
+        _currentTool = MasterControl.ControlType.Combo
 
 
     End Sub
@@ -176,7 +176,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 10
+        _currentTool = MasterControl.ControlType.Slider
 
     End Sub
 
@@ -184,7 +184,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 11
+        _currentTool = MasterControl.ControlType.Progress
 
     End Sub
 
@@ -192,7 +192,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 12
+        _currentTool = MasterControl.ControlType.Table
 
     End Sub
 
@@ -200,7 +200,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 13
+        _currentTool = MasterControl.ControlType.Image
 
     End Sub
 
@@ -208,7 +208,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 14
+        _currentTool = MasterControl.ControlType.Sound
 
     End Sub
 
@@ -216,7 +216,7 @@ Public Class frmMain
 
         _clearToolbox()
         sender.BackColor = System.Drawing.Color.FromArgb(153, 204, 255)
-        _currentTool = 15
+        _currentTool = MasterControl.ControlType.Movie
 
     End Sub
 
@@ -305,7 +305,7 @@ Public Class frmMain
 
     Private Sub tbbFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbbFileOpen.Click
 
-        mnuFileLoad_Click(mnuFileSave, New EventArgs())
+        mnuFileLoad_Click(mnuFileLoad, New EventArgs())
 
     End Sub
 
@@ -358,8 +358,8 @@ Public Class frmMain
 
         Catch ex As Exception
 
-            MsgBox("Beim Speichern ist ein Fehler aufgetreten." & Chr(13) & Chr(10) & _
-               Chr(13) & Chr(10) & _
+            MsgBox("Beim Speichern ist ein Fehler aufgetreten." & vbCrLf & _
+               vbCrLf & _
                "Fehlerbeschreibung: " & ex.Message, MsgBoxStyle.Critical, "Speicherfehler")
 
         End Try
@@ -432,8 +432,8 @@ Public Class frmMain
             End If
         Catch ex As Exception
 
-            MsgBox("Beim Speichern ist ein Fehler aufgetreten." & Chr(13) & Chr(10) & _
-               Chr(13) & Chr(10) & _
+            MsgBox("Beim Speichern ist ein Fehler aufgetreten." & vbCrLf & _
+               vbCrLf & _
                "Fehlerbeschreibung: " & ex.Message, MsgBoxStyle.Critical, "Speicherfehler")
 
         End Try
@@ -567,11 +567,11 @@ Public Class frmMain
     Public Function LoadCode(ByVal code As String) As Boolean
 
         ' Datei prüfen
-        Dim p1 As String = Mid(code, 1, 32)
-        code = (Mid(code, 33))
+        Dim checksum As String = Mid(code, 1, 32)
+        code = Mid(code, 33)
         ' The checksum covers the Base64 text, so it is checked before decoding. Any change to the
         ' file body makes the load fail with the message below.
-        If p1 = md5(code) Then
+        If checksum = md5(code) Then
 
             ' Datei ist einwandfrei
             code = FromBase64(code)
@@ -600,11 +600,11 @@ Public Class frmMain
 
             ' Datei ungültig
             MsgBox("Die Datei konnte nicht verifiziert werden." &
-                   Chr(13) & Chr(10) &
+                   vbCrLf &
                    "Das kann folgende Gründe haben:" &
-                   Chr(13) & Chr(10) & " - " &
+                   vbCrLf & " - " &
                    "Die Datei ist keine gültige RenriDex - Datei" &
-                   Chr(13) & Chr(10) & " - " &
+                   vbCrLf & " - " &
                    "Die Datei wurde in einem externen Editor bearbeitet",
                    MsgBoxStyle.Critical,
                    "Fehler"
