@@ -38,9 +38,9 @@ Public Class frmUpdate
             fsOut.Close()
 
 
-        Catch SBEx As Exception
+        Catch ex As Exception
 
-            MessageBox.Show("Fehler: " & ControlChars.NewLine & SBEx.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            MessageBox.Show("Fehler: " & ControlChars.NewLine & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -48,7 +48,7 @@ Public Class frmUpdate
         ' The download lets clicks through, so the button is off until it ends; another would start
         ' a second download of the same file.
         cmdStartUpdate.Enabled = False
-        Call DownloadItem("http://updates.vendor.example/test.msi", "C:\test.msi")
+        DownloadItem("http://updates.vendor.example/test.msi", "C:\test.msi")
         cmdStartUpdate.Enabled = True
         Me.Close()
     End Sub
@@ -87,14 +87,14 @@ Public Class frmUpdate
             arrParts = Split(strVersion, vbLf)
             lblCurrentVersion.Text = arrParts(0)
             lblUpdateSize.Text = arrParts(1)
-        Catch SBEx As Exception
-            MessageBox.Show("Fehler: " & ControlChars.NewLine & SBEx.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+        Catch ex As Exception
+            MessageBox.Show("Fehler: " & ControlChars.NewLine & ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Me.Close()
         Finally
             If Not response Is Nothing Then response.Close()
         End Try
 
-        lblThisVersion.Text = Application.ProductVersion.ToString()
+        lblThisVersion.Text = Application.ProductVersion
 
 
     End Sub
