@@ -135,7 +135,7 @@ Public Class WorkBoard
         Next
 
         ' Tool 0 is the mouse, which only selects.
-        If hit Is Nothing And _currentTool >= 1 And _currentTool <= 15 Then
+        If hit Is Nothing And _currentTool >= MasterControl.ControlType.Label And _currentTool <= MasterControl.ControlType.Movie Then
             RaiseEvent PropertyChanged()
             hit = _newControl(_alignPoint(e.Location))
             _controls.Add(hit)

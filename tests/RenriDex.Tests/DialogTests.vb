@@ -36,7 +36,7 @@ Public Class DialogTests
     <Fact>
     Sub TableTitlesFromDialogReachBoardAndCode()
         Dim main As frmMain = MainWindow()
-        _currentTool = 12
+        _currentTool = MasterControl.ControlType.Table
         Mouse(main.wbControls, "Down", 20, 20)
         Dim table As MasterControl = main.wbControls.WorkBoardControls(1)
 
@@ -60,7 +60,7 @@ Public Class DialogTests
     <Fact>
     Sub FontDialogSetsChosenFontAndKeepsOneItDoesNotList()
         Dim main As frmMain = MainWindow()
-        _currentTool = 3
+        _currentTool = MasterControl.ControlType.Text
         Mouse(main.wbControls, "Down", 20, 20)
         ' A font that an older file brings, which neither list holds.
         Dim field As MasterControl = main.wbControls.WorkBoardControls(1)
@@ -86,7 +86,7 @@ Public Class DialogTests
         Dim main As frmMain = MainWindow()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "renridex-ton.wav")
         IO.File.WriteAllBytes(file, New Byte(2047) {})
-        _currentTool = 14
+        _currentTool = MasterControl.ControlType.Sound
         Mouse(main.wbControls, "Down", 20, 20)
         WhenShown(Of frmFile)(Sub(f)
                                   WhenFileDialogShown(file)

@@ -3,10 +3,10 @@ Public Class ElementTests
     <Fact>
     Sub SavedTableAndSliderLoadBackAsSaved()
         Dim main As frmMain = MainWindow()
-        _currentTool = 12
+        _currentTool = MasterControl.ControlType.Table
         Mouse(main.wbControls, "Down", 20, 20)
         EditRow(main.proList, "Spalten", "4")
-        _currentTool = 10
+        _currentTool = MasterControl.ControlType.Slider
         Mouse(main.wbControls, "Down", 20, 250)
         EditRow(main.proList, "Maximum", "200")
         EditRow(main.proList, "Minimum", "150")
@@ -28,7 +28,7 @@ Public Class ElementTests
     Sub EntriesTypedAsLinesStayEntries()
         Dim main As frmMain = MainWindow()
         Dim list As PropertyList = main.proList
-        _currentTool = 9
+        _currentTool = MasterControl.ControlType.Combo
         Mouse(main.wbControls, "Down", 20, 20)
         ' Typed lines as Mono's box separates them.
         OpenRow(list, "Einträge")
@@ -54,7 +54,7 @@ Public Class ElementTests
     <InlineData(2, 2, "B")>
     Sub ColumnsKeepToOneToTwentySix(ByVal entered As Integer, ByVal cols As Integer, ByVal lastTitle As String)
         Dim main As frmMain = MainWindow()
-        _currentTool = 12
+        _currentTool = MasterControl.ControlType.Table
         Mouse(main.wbControls, "Down", 20, 20)
         EditRow(main.proList, "Spalten", entered)
 
@@ -68,13 +68,13 @@ Public Class ElementTests
     <Fact>
     Sub ContentAndPasswordCharRowsReachElement()
         Dim main As frmMain = MainWindow()
-        _currentTool = 5
+        _currentTool = MasterControl.ControlType.RowArea
         Mouse(main.wbControls, "Down", 20, 20)
         EditRow(main.proList, "Inhalt", "Hallo")
         Assert.Equal("Hallo", main.wbControls.WorkBoardControls(1).Value)
         Assert.Equal("Hallo", RowText(main.proList, "Inhalt"))
 
-        _currentTool = 6
+        _currentTool = MasterControl.ControlType.Password
         Mouse(main.wbControls, "Down", 20, 200)
         EditRow(main.proList, "Ersatzzeichen", "#")
         Assert.Equal("#"c, main.wbControls.WorkBoardControls(2).PassChar)
@@ -96,10 +96,10 @@ Public Class ElementTests
     <Fact>
     Sub QuotesBackslashesAndLinesStayInsideJavaStrings()
         Dim main As frmMain = MainWindow()
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Mouse(main.wbControls, "Down", 20, 20)
         EditRow(main.proList, "Beschriftung", "Sag ""Hallo"" C:\Daten")
-        _currentTool = 4
+        _currentTool = MasterControl.ControlType.CharArea
         Mouse(main.wbControls, "Down", 20, 100)
         EditRow(main.proList, "Inhalt", "Zeile eins" & vbCrLf & "Zeile zwei")
         main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)
@@ -110,9 +110,9 @@ Public Class ElementTests
     <Fact>
     Sub SliderAndProgressWithMaximumZeroStillDraw()
         Dim main As frmMain = MainWindow()
-        For Each tool As Integer In {10, 11}
+        For Each tool As MasterControl.ControlType In {MasterControl.ControlType.Slider, MasterControl.ControlType.Progress}
             _currentTool = tool
-            Mouse(main.wbControls, "Down", 20 + (tool - 10) * 200, 20)
+            Mouse(main.wbControls, "Down", 20 + (tool - MasterControl.ControlType.Slider) * 200, 20)
             EditRow(main.proList, "Wert", "50")
             EditRow(main.proList, "Maximum", "0")
             Assert.Equal({"0", "50"}, {RowText(main.proList, "Maximum"), RowText(main.proList, "Wert")})
@@ -122,7 +122,7 @@ Public Class ElementTests
     <Fact>
     Sub LineCommentIsColoured()
         Dim main As frmMain = MainWindow()
-        _currentTool = 7
+        _currentTool = MasterControl.ControlType.Checkbox
         Mouse(main.wbControls, "Down", 20, 20)
         EditRow(main.proList, "Aktiviert", "1")
         main.cbCode.GenerateCode(main.wbControls.WorkBoardControls)

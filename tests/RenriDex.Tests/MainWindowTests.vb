@@ -31,7 +31,7 @@ Public Class MainWindowTests
         IO.Directory.CreateDirectory(folder)
         Dim saved As String = IO.Path.Combine(folder, "Etikett.bgc"), notes As String = IO.Path.Combine(folder, "Notizen.bgc")
         IO.File.WriteAllText(notes, "Notizen, keine Projektdatei")
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Mouse(main.wbControls, "Down", 40, 40)
         WhenFileDialogShown(saved)
         main.mnuFileSaveAs.PerformClick()
@@ -49,7 +49,7 @@ Public Class MainWindowTests
 
         ' A new project has no file yet, so saving it asks for one.
         main.mnuFileNewStandard.PerformClick()
-        _currentTool = 2
+        _currentTool = MasterControl.ControlType.Button
         Mouse(main.wbControls, "Down", 40, 100)
         Dim asked As Boolean = False
         WhenShown(Function(f) f.GetType().Name = "DialogForm", Sub(f)

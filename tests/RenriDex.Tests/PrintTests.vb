@@ -26,7 +26,7 @@ Public Class PrintTests
     <Fact>
     Sub GeneratedCodePrintsOverPagesBreakingAtLines()
         Dim main As frmMain = MainWindow()
-        _currentTool = 2
+        _currentTool = MasterControl.ControlType.Button
         For i As Integer = 1 To 40
             Mouse(main.wbControls, "Down", 10 + (i Mod 4) * 110, 10 + (i \ 4) * 30)
         Next

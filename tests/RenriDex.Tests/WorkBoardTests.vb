@@ -35,7 +35,7 @@ Public Class WorkBoardTests
             g.Clear(Color.Orange)
             bmp.Save(file, Imaging.ImageFormat.Png)
         End Using
-        _currentTool = 13
+        _currentTool = MasterControl.ControlType.Image
         Mouse(main.wbControls, "Down", 40, 40)
         Dim image As MasterControl = main.wbControls.WorkBoardControls(1)
         Assert.NotEqual(Color.Orange.ToArgb(), Painted(main.wbControls).GetPixel(45, 45).ToArgb())
@@ -50,7 +50,7 @@ Public Class WorkBoardTests
     Sub MovedElementLandsOnGridAndUndoRedoMovesIt()
         Dim main As frmMain = MainWindow()
         Dim board As WorkBoard = main.wbControls
-        _currentTool = 2
+        _currentTool = MasterControl.ControlType.Button
 
         Mouse(board, "Down", 33, 47)
         Mouse(board, "Up", 33, 47)
@@ -75,7 +75,7 @@ Public Class WorkBoardTests
     Sub WithoutAlignOnGridElementsStayWhereDropped()
         Dim main As frmMain = MainWindow()
         main.wbControls.AlignOnGrid = False
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Try
             Drag(main.wbControls, New Point(33, 47), New Point(44, 58))
             Assert.Equal(New Point(44, 58), main.wbControls.WorkBoardControls(1).Rect.Location)
@@ -88,7 +88,7 @@ Public Class WorkBoardTests
     Sub SelectAllShowsMarksAndUnselectHidesThem()
         Dim main As frmMain = MainWindow()
         Dim board As WorkBoard = main.wbControls
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Mouse(board, "Down", 40, 40)
         Mouse(board, "Down", 40, 100)
         _currentTool = 0
@@ -107,7 +107,7 @@ Public Class WorkBoardTests
     <Fact>
     Sub NewStandardProjectEmptiesBoardAndList()
         Dim main As frmMain = MainWindow()
-        _currentTool = 3
+        _currentTool = MasterControl.ControlType.Text
         Mouse(main.wbControls, "Down", 40, 40)
         Assert.Equal("hatTextfeld1", RowText(main.proList, "Name"))
 
@@ -119,7 +119,7 @@ Public Class WorkBoardTests
     <Fact>
     Sub NewNamesAreUniquePerType()
         Dim main As frmMain = MainWindow()
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Mouse(main.wbControls, "Down", 40, 40)
         EditRow(main.proList, "Name", "hatEtikett2")
         Mouse(main.wbControls, "Down", 40, 100)
@@ -130,7 +130,7 @@ Public Class WorkBoardTests
     <Fact>
     Sub HitTestFollowsSizeEditedInList()
         Dim main As frmMain = MainWindow()
-        _currentTool = 1
+        _currentTool = MasterControl.ControlType.Label
         Mouse(main.wbControls, "Down", 40, 40)
         EditRow(main.proList, "Breite", "300")
 
@@ -143,7 +143,7 @@ Public Class WorkBoardTests
     <Fact>
     Sub CheckingRadioUnchecksOthersOfItsGroupOnly()
         Dim main As frmMain = MainWindow()
-        _currentTool = 8
+        _currentTool = MasterControl.ControlType.Radio
         For y As Integer = 20 To 140 Step 40
             Mouse(main.wbControls, "Down", 20, y)
             EditRow(main.proList, "Aktiviert", "1")
